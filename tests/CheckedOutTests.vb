@@ -24,7 +24,8 @@ Public Class Site
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        serve.Kill(True)
+        Process.Start("kill", serve.Id.ToString()).WaitForExit()
+        serve.WaitForExit()
     End Sub
 End Class
 
