@@ -49,11 +49,6 @@ Partial Class passwords_shared_checkedout
             End If
 
             CheckedOutLabel.Text = strText
-            ' The values are cleared once shown, so a reload reads them as empty and shows the
-            ' disabled message.
-            Session.Remove("CheckOutUserName")
-            Session.Remove("CheckOutUserID")
-            Session.Remove("CheckInAt")
 
         End If
 

@@ -48,9 +48,12 @@ Public Class CheckedOutTests
     <Fact>
     Public Sub ShowsHolderAndCheckInInUserCulture()
         Dim client As New HttpClient()
-        Assert.Equal("This password record is currently checked out to Jane O&#39;Brien &amp; Co (42).<br><br>It will automatically be checked back in at 16.12.2026 09:30:00 if not manually checked in beforehand.",
-                     Notice(client, SignIn & "UserCultureInfo=de-DE&CheckOutUserName=Jane%20O'Brien%20%26%20Co&CheckOutUserID=42&CheckInAt=2026-12-16%2009:30:00"))
-        Assert.Matches("<head[^>]*>[\s\S]*<style[\s\S]*</head>", client.GetStringAsync(site.Url & "/checkedout.aspx").Result)
+        Dim text As String = "This password record is currently checked out to Jane O&#39;Brien &amp; Co (42).<br><br>It will automatically be checked back in at 16.12.2026 09:30:00 if not manually checked in beforehand."
+        Assert.Equal(text, Notice(client, SignIn & "UserCultureInfo=de-DE&CheckOutUserName=Jane%20O'Brien%20%26%20Co&CheckOutUserID=42&CheckInAt=2026-12-16%2009:30:00"))
+        ' A reload shows the same notice.
+        Dim page As String = client.GetStringAsync(site.Url & "/checkedout.aspx").Result
+        Assert.Contains(text, page)
+        Assert.Matches("<head[^>]*>[\s\S]*<style[\s\S]*</head>", page)
     End Sub
 
     <Fact>
@@ -59,11 +62,9 @@ Public Class CheckedOutTests
     End Sub
 
     <Fact>
-    Public Sub DisabledCheckInAndValuesClearedOnceShown()
-        Dim client As New HttpClient()
+    Public Sub ShowsDisabledCheckIn()
         Assert.Equal("This password record is currently checked out to Jane (42).<br><br>Automatic check-in for this record has been disabled.",
-                     Notice(client, SignIn & "UserCultureInfo=&CheckOutUserName=Jane&CheckOutUserID=42&CheckInAt="))
-        Assert.Equal("This password record is currently checked out to  ().<br><br>Automatic check-in for this record has been disabled.", Notice(client, "/checkedout.aspx"))
+                     Notice(New HttpClient(), SignIn & "UserCultureInfo=&CheckOutUserName=Jane&CheckOutUserID=42&CheckInAt="))
     End Sub
 
     <Fact>
